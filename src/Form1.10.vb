@@ -12,12 +12,6 @@ Partial Public Class Form1
 
     '当月選択された年月
 
-    <DllImport("gdi32.dll", EntryPoint:="BitBlt")>
-    Private Shared Function BitBlt(ByVal hdcDest As IntPtr, ByVal nXDest As Integer, ByVal nYDest As Integer,
-                                   ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcSrc As IntPtr,
-                                   ByVal nXSrc As Integer, ByVal nYSrc As Integer, ByVal dwRop As Integer) As Boolean
-    End Function
-
     '印刷ボタンクリック
     Private Sub PrintBtn_Click(sender As Object, e As EventArgs) Handles PrintBtn.Click
         '印刷処理に必要なオブジェクトを作成

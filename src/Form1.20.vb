@@ -363,7 +363,7 @@ Partial Public Class Form1
                 LastIOTabPage = 0
                 hinmei = search_hinmei_from_textbox(tb)
                 search_from_in_and_select(CInt(Text1_0.Text), CInt(Text1_1.Text), hinmei)
-                TopBtn_Click(CType(2, System.Object))
+                TopBtn_Click(2)
             ElseIf res = DialogResult.Cancel Then
                 kantan_ask1.Dispose()
                 Return
@@ -380,7 +380,7 @@ Partial Public Class Form1
                 LastIOTabPage = 0
                 hinmei = search_hinmei_from_textbox(tb)
                 search_from_in_and_select(CInt(Text1_0.Text), CInt(Text1_1.Text), hinmei)
-                TopBtn_Click(CType(2, System.Object))
+                TopBtn_Click(2)
             End If
         End If
 
@@ -430,7 +430,7 @@ Partial Public Class Form1
                 LastIOTabPage = 1
                 hinmei = search_hinmei_from_textbox(tb)
                 search_from_out_and_select(CInt(Text1_0.Text), CInt(Text1_1.Text), hinmei)
-                TopBtn_Click(CType(2, System.Object))
+                TopBtn_Click(2)
             ElseIf res = DialogResult.Cancel Then
                 kantan_ask1.Dispose()
                 Return
@@ -447,7 +447,7 @@ Partial Public Class Form1
                 LastIOTabPage = 1
                 hinmei = search_hinmei_from_textbox(tb)
                 search_from_out_and_select(CInt(Text1_0.Text), CInt(Text1_1.Text), hinmei)
-                TopBtn_Click(CType(2, System.Object))
+                TopBtn_Click(2)
             End If
         End If
 

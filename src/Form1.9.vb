@@ -314,10 +314,7 @@ Partial Public Class Form1
         If Text2_8.ReadOnly = False And Text1_10.ReadOnly = False Then
             If Val(Text2_8.Text) > 0 And Val(Text1_10.Text) > 0 Then
                 If kobetu_syukei_cnt(Text2_8) = 1 Then
-                    ' Unlike every other row, the 帳票 row never calls myRepDataIN. When
-                    ' kobetu_syukei_cnt returns 1 it still adds through myAddDataIN, and only the
-                    ' last flag changes (False here, True in the Else branch).
-                    myAddDataIN(Get_IN(8), Val(Text2_8.Text), Val(Text1_10.Text), Text1_0.Text, Text1_1.Text, False)
+                    myRepDataIN(Get_IN(8), Val(Text2_8.Text), Val(Text1_10.Text), Text1_0.Text, Text1_1.Text)
                 Else
                     myAddDataIN(Get_IN(8), Val(Text2_8.Text), Val(Text1_10.Text), Text1_0.Text, Text1_1.Text, True)
                 End If

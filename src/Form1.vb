@@ -178,6 +178,9 @@ Partial Public Class Form1
     Dim GlobalOutSort As Integer
 
     Const HEADER_HEIGHT As Integer = 86
+    ' 簡単入力の登録ボタンの位置（集計欄の上、右寄せ）
+    Const EDIT_BUTTON_X As Integer = 592
+    Const EDIT_BUTTON_Y As Integer = 787
 
     ''' <summary>
     ''' A Boolean field starts as False until it is set.

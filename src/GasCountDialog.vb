@@ -241,7 +241,7 @@ Public Class GasCountDialog
                     ErrFlg = False
                 Else
                     Try
-                        If CType(TB_V_5.Text, Single) <= 0 Then ErrFlg = True
+                        If CType(TB_V_5.Text, Single) <= 0 Then ErrFlg = False
                     Catch ex As Exception
                         ErrFlg = False
                     End Try
