@@ -1,0 +1,123 @@
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Reflection
+
+' テスト全体を 1 スレッドずつ順に動かす（フォームは 1 つのスレッドで扱う）
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' 画面を操作する補助。モーダルの画面（ダイアログ、メッセージボックス）には、
+''' 利用者と同じように、開いたときに順番どおり答える。
+''' </summary>
+Public Module Ui
+
+    Private ReadOnly pending As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private WithEvents poll As Timer
+    ''' <summary>答えたメッセージボックスの本文</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    Public ReadOnly Dir As String = AppDomain.CurrentDomain.BaseDirectory
+
+    ''' <summary>前のテストの設定とデータファイルを消す。</summary>
+    Public Sub Clean()
+        pending.Clear()
+        Messages.Clear()
+        For Each f As String In Directory.GetFiles(Dir)
+            If f.EndsWith(".txt") Or f.EndsWith(".xml") And Not f.EndsWith(".exe.xml") Or f.EndsWith(".bak") Or f.EndsWith(".csv") Then File.Delete(f)
+        Next
+        Environment.SetEnvironmentVariable("windir", Path.Combine(Dir, "nowin"))
+    End Sub
+
+    ''' <summary>型 T の画面が開いたら act で答える。</summary>
+    Public Sub Answer(Of T As Form)(ByVal act As Action(Of T))
+        Enqueue(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)))
+    End Sub
+
+    ''' <summary>Form1 の読み込み（Form1_Load）が終わったら act を実行する。</summary>
+    Public Sub WhenLoaded(ByVal act As Action(Of Form1))
+        Enqueue(Function(f) TypeOf f Is Form1 AndAlso CBool(Field(f, "GlobalKidouFlag")), Sub(f) act(DirectCast(f, Form1)))
+    End Sub
+
+    ''' <summary>次のメッセージボックスに result で答え、本文を Messages に残す。</summary>
+    Public Sub AnswerMessage(Optional ByVal result As DialogResult = DialogResult.OK)
+        Enqueue(Function(f) f.GetType().Name = "MessageBoxForm",
+                Sub(f)
+                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                    f.DialogResult = result
+                End Sub)
+    End Sub
+
+    Private Sub Enqueue(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(match, act))
+        If poll Is Nothing Then
+            poll = New Timer With {.Interval = 30}
+        End If
+        poll.Start()
+    End Sub
+
+    Private Sub poll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles poll.Tick
+        If pending.Count = 0 Then
+            poll.Stop()
+            Return
+        End If
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso pending.Peek().Key(f) Then
+                pending.Dequeue().Value.Invoke(f)
+                Return
+            End If
+        Next
+    End Sub
+
+    ''' <summary>全ての答えが使われたことを確かめる。</summary>
+    Public Sub AllAnswered()
+        Assert.Equal(0, pending.Count)
+    End Sub
+
+    ''' <summary>dialog1（ようこそ）に利用者として入力して開始ボタンを押す答え。</summary>
+    Public Sub AnswerWelcome(Optional ByVal company As String = "ABC", Optional ByVal office As String = "Tokyo",
+                             Optional ByVal policy As String = "Reduce CO2", Optional ByVal target As String = "10")
+        Answer(Of dialog1)(Sub(d)
+                               If Not d.TextBox_Kigyo.ReadOnly Then
+                                   d.TextBox_Kigyo.Text = company
+                                   d.TextBox_Jigyosyo.Text = office
+                               End If
+                               d.TextBox_housin.Text = policy
+                               d.TextBox_mokuhyo.Text = target
+                               d.Button1.PerformClick()
+                           End Sub)
+    End Sub
+
+    ''' <summary>Sub Main と同じように Form1 を作って開く。dialog1 には AnswerWelcome で答える。</summary>
+    Public Function Open(Optional ByVal fresh As Boolean = True) As Form1
+        If fresh Then Clean()
+        AnswerWelcome()
+        Dim f As New Form1
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>画面を閉じる（閉じるボタンと同じ Form_Closing を通る）。</summary>
+    Public Sub Close(ByVal f As Form1)
+        f.Close()
+        f.Dispose()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Form1 の Private メソッドを呼ぶ。</summary>
+    Public Function Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(o, args)
+    End Function
+
+    ''' <summary>Form1 の Private フィールドを読む。</summary>
+    Public Function Field(ByVal o As Object, ByVal name As String) As Object
+        Return o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+    ''' <summary>ヘッダーのボタンでページを開く。</summary>
+    Public Sub Page(ByVal f As Form1, ByVal index As Integer)
+        Invoke(f, "TopBtn" & index & "_Click", f, EventArgs.Empty)
+        Application.DoEvents()
+    End Sub
+
+End Module
