@@ -2,7 +2,7 @@ Imports System.Collections.Generic
 Imports System.IO
 Imports System.Reflection
 
-' テスト全体を 1 スレッドずつ順に動かす（フォームは 1 つのスレッドで扱う）
+' テストは 1 つずつ順に動かす（画面を同時に開かない）
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -13,8 +13,12 @@ Public Module Ui
 
     Private ReadOnly pending As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private WithEvents poll As Timer
+    Private pollThread As Threading.Thread
+    Private stuck As Integer
     ''' <summary>答えたメッセージボックスの本文</summary>
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>答えの用意がなく閉じた画面</summary>
+    Public ReadOnly Unexpected As New List(Of String)
 
     Public ReadOnly Dir As String = AppDomain.CurrentDomain.BaseDirectory
 
@@ -22,6 +26,7 @@ Public Module Ui
     Public Sub Clean()
         pending.Clear()
         Messages.Clear()
+        Unexpected.Clear()
         For Each f As String In Directory.GetFiles(Dir)
             If f.EndsWith(".txt") Or f.EndsWith(".xml") And Not f.EndsWith(".exe.xml") Or f.EndsWith(".bak") Or f.EndsWith(".csv") Then File.Delete(f)
         Next
@@ -49,27 +54,39 @@ Public Module Ui
 
     Private Sub Enqueue(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(match, act))
-        If poll Is Nothing Then
+        ' タイマーは作ったスレッドでしか動かないので、テストのスレッドごとに作る
+        If poll Is Nothing OrElse pollThread IsNot Threading.Thread.CurrentThread Then
             poll = New Timer With {.Interval = 30}
+            pollThread = Threading.Thread.CurrentThread
+            poll.Start()
         End If
-        poll.Start()
     End Sub
 
     Private Sub poll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles poll.Tick
-        If pending.Count = 0 Then
-            poll.Stop()
-            Return
-        End If
         For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso pending.Peek().Key(f) Then
+            If f.Visible AndAlso pending.Count > 0 AndAlso pending.Peek().Key(f) Then
+                stuck = 0
                 pending.Dequeue().Value.Invoke(f)
+                Return
+            End If
+        Next
+        ' 答えの用意のないモーダル画面は、しばらく待ってから閉じて記録する（テストが止まらないように）
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso f.Modal Then
+                stuck += 1
+                If stuck > 60 Then
+                    stuck = 0
+                    Unexpected.Add(f.GetType().Name & ": " & f.Text)
+                    f.DialogResult = DialogResult.Cancel
+                End If
                 Return
             End If
         Next
     End Sub
 
-    ''' <summary>全ての答えが使われたことを確かめる。</summary>
+    ''' <summary>全ての答えが使われ、答えの用意のない画面が開かなかったことを確かめる。</summary>
     Public Sub AllAnswered()
+        Assert.Empty(Unexpected)
         Assert.Equal(0, pending.Count)
     End Sub
 
@@ -94,12 +111,16 @@ Public Module Ui
         Dim f As New Form1
         f.Show()
         Application.DoEvents()
+        AllAnswered()
         Return f
     End Function
 
     ''' <summary>画面を閉じる（閉じるボタンと同じ Form_Closing を通る）。</summary>
     Public Sub Close(ByVal f As Form1)
+        ' 簡単入力に登録していない値があれば、登録せずに閉じる
+        If CInt(Field(f, "LastTabPage")) = 1 Then AnswerMessage(DialogResult.No)
         f.Close()
+        pending.Clear()
         f.Dispose()
         Application.DoEvents()
     End Sub
