@@ -52,6 +52,15 @@ Public Module Ui
                 End Sub)
     End Sub
 
+    ''' <summary>次のファイル選択画面にファイル名を入力し、開く（保存）ボタンを押す。</summary>
+    Public Sub AnswerFile(ByVal dlg As FileDialog, ByVal fileName As String)
+        Enqueue(Function(f) f.GetType().Name = "DialogForm",
+                Sub(f)
+                    CType(Field(dlg, "fileNameComboBox"), ComboBox).Text = fileName
+                    CType(Field(dlg, "openSaveButton"), Button).PerformClick()
+                End Sub)
+    End Sub
+
     Private Sub Enqueue(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(match, act))
         ' タイマーは作ったスレッドでしか動かないので、テストのスレッドごとに作る
@@ -132,7 +141,11 @@ Public Module Ui
 
     ''' <summary>Form1 の Private フィールドを読む。</summary>
     Public Function Field(ByVal o As Object, ByVal name As String) As Object
-        Return o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+        Dim t As Type = o.GetType()
+        Do While t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+            t = t.BaseType
+        Loop
+        Return t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
     End Function
 
     ''' <summary>ヘッダーのボタンでページを開く。</summary>
