@@ -417,14 +417,14 @@ Partial Public Class Form1
 
         x = Grid_x + dpi2inch(488)
         y = Grid_y + dpi2inch(241)
-        ' Combo1 and Combo2 must have a selection or ToString throws. These values are
-        ' left-aligned and wrap when too long.
-        line = Combo1.SelectedItem.ToString
+        ' Combo1 and Combo2 print "" when nothing is selected. These values are left-aligned and
+        ' wrap when too long.
+        line = Combo1.Text
         draw_textbox(e.Graphics, x, y, dpi2inch(107), dpi2inch(19), line, gfont_8_norm, Brushes.Black, 0, 1)
 
         x = Grid_x + dpi2inch(488)
         y = Grid_y + dpi2inch(278)
-        line = Combo2.SelectedItem.ToString
+        line = Combo2.Text
         draw_textbox(e.Graphics, x, y, dpi2inch(107), dpi2inch(19), line, gfont_8_norm, Brushes.Black, 0, 1)
 
         x = Grid_x + dpi2inch(488)

@@ -61,6 +61,11 @@ Public Module Ui
                 End Sub)
     End Sub
 
+    ''' <summary>次の印刷ダイアログに result で答える。</summary>
+    Public Sub AnswerPrintDialog(ByVal result As DialogResult)
+        Enqueue(Function(f) f.GetType().Name = "DialogForm", Sub(f) f.DialogResult = result)
+    End Sub
+
     Private Sub Enqueue(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(match, act))
         ' タイマーは作ったスレッドでしか動かないので、テストのスレッドごとに作る
