@@ -80,7 +80,10 @@ Public Module Ui
         For Each f As Form In Application.OpenForms
             If f.Visible AndAlso pending.Count > 0 AndAlso pending.Peek().Key(f) Then
                 stuck = 0
-                pending.Dequeue().Value.Invoke(f)
+                ' タイマーの処理を終えてから答える（答えがさらにモーダル画面を開いても止まらない）
+                Dim act = pending.Dequeue().Value
+                Dim target = f
+                f.BeginInvoke(New MethodInvoker(Sub() act.Invoke(target)))
                 Return
             End If
         Next
