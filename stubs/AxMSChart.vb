@@ -224,10 +224,14 @@ Namespace AxMSChart20Lib
 
                 Dim stepX As Single = CSng(area.Width / Math.Max(rows, 1))
                 Dim pts(rows - 1) As PointF
-                Dim vertical As New StringFormat(StringFormatFlags.DirectionVertical)
                 For r = 0 To rows - 1
                     pts(r).X = area.Left + stepX * (r + 0.5F)
-                    g.DrawString(CStr(data(r, 0)), f, Brushes.Black, pts(r).X - f.Height / 2, area.Bottom + 2, vertical)
+                    ' 行ラベルは縦書き（90 度回して描く）
+                    Dim state = g.Save()
+                    g.TranslateTransform(pts(r).X + f.Height / 2, area.Bottom + 2)
+                    g.RotateTransform(90)
+                    g.DrawString(CStr(data(r, 0)), f, Brushes.Black, 0, 0)
+                    g.Restore(state)
                 Next
                 For c = 1 To columns
                     Dim s As MSChart20Lib.Series = Plot.SeriesCollection(c)

@@ -62,6 +62,14 @@ Public Class GasTests
         ' 基準の値は全国平均のまま（0 は保存されない）
         Assert.Equal(0, f.gGasDatas(0).netsu)
         Assert.Equal(0.0513 * 41.1 * 10, CityGasCo2(f, "2026", "6"), 6)
+        ' 削除の印を付けた履歴の行は OK で消える
+        Ui.Answer(Of GasCountDialog)(Sub(d)
+                                         d.CB_DEL_1.Checked = True
+                                         d.Button1.PerformClick()
+                                     End Sub)
+        f.Button_GAS.PerformClick()
+        Ui.AllAnswered()
+        Assert.Equal(1, CInt(Ui.Field(f, "gGasCount")))
         Ui.Close(f)
     End Sub
 

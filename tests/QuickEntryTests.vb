@@ -129,6 +129,20 @@ Public Class QuickEntryTests
         Assert.Equal(2, CInt(Ui.Field(f, "LastTabPage")))
         Assert.True(f.BASE3.Visible)
         Assert.Equal(Form1.Get_OUT(0), CStr(f.MSFlexGrid2(f.MSFlexGrid2.CurrentCell.RowNumber, 2)))
+        ' 同じ月に 2 件ある欄は「データ入力」画面への移動を尋ねる
+        Ui.Invoke(f, "TabIn_Click", f, EventArgs.Empty)
+        Ui.Invoke(f, "ToggleBtnIn_Click", 0)
+        f.DTPicker1.Value = New Date(2026, 4, 20)
+        f.Text2_20.Text = "100"
+        f.Text1_20.Text = "2000"
+        f.Command1.PerformClick()
+        Assert.Equal(2, Table(f, "dataTableIn").Rows.Count)
+        Ui.Page(f, 1)
+        Ui.AnswerMessage(DialogResult.Cancel)
+        Ui.Invoke(f, "kantan_text_IN_Click", f.Text2_0, EventArgs.Empty)
+        Ui.AllAnswered()
+        Assert.StartsWith("同年同月で複数件数入力されている項目です。", Ui.Messages(Ui.Messages.Count - 1))
+        Assert.True(f.Text2_0.ReadOnly)
         Ui.Close(f)
     End Sub
 
