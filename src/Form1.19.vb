@@ -370,7 +370,6 @@ Partial Public Class Form1
         ' Mono の DataGrid は空の表に最初の行が入ると現在のセルを動かせなくなるので、その間だけ外しておく
         AddHandler dataTableIn.RowChanging, Sub(o, ev) If dataTableIn.Rows.Count = 0 Then MSFlexGrid1.SetDataBinding(Nothing, "")
         AddHandler dataTableIn.RowChanged, Sub(o, ev) If MSFlexGrid1.DataSource Is Nothing Then MSFlexGrid1.SetDataBinding(dataTableIn, dataTableIn.TableName)
-        ' Mono の DataGrid は表に加えた行を数え直さないので、行が変わるたびに数え直させる
 
     End Sub
 
@@ -434,7 +433,6 @@ Partial Public Class Form1
         ' Mono の DataGrid は空の表に最初の行が入ると現在のセルを動かせなくなるので、その間だけ外しておく
         AddHandler dataTableOut.RowChanging, Sub(o, ev) If dataTableOut.Rows.Count = 0 Then MSFlexGrid2.SetDataBinding(Nothing, "")
         AddHandler dataTableOut.RowChanged, Sub(o, ev) If MSFlexGrid2.DataSource Is Nothing Then MSFlexGrid2.SetDataBinding(dataTableOut, dataTableOut.TableName)
-        ' Mono の DataGrid は表に加えた行を数え直さないので、行が変わるたびに数え直させる
 
     End Sub
 
