@@ -82,7 +82,6 @@ Partial Class GasCountDialog
         'Button1
         '
         Me.Button1.BackColor = System.Drawing.Color.White
-        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button1.Image = CType(resources.GetObject("Button1.Image"), System.Drawing.Image)
         Me.Button1.Location = New System.Drawing.Point(182, 320)

@@ -251,7 +251,7 @@ Public Class GasCountDialog
 
         If Not ErrFlg Then
             MsgBox("年・月・数値の入力を確認してください。")
-            ' Button1 has DialogResult OK. Resetting it to None keeps the dialog open so the user
+            ' Only the success path below sets DialogResult, so the dialog stays open and the user
             ' can correct the input.
             Me.DialogResult = Windows.Forms.DialogResult.None
             Exit Sub
@@ -477,7 +477,9 @@ Public Class GasCountDialog
         Call delete_one_line(2)
         Call delete_one_line(1)
 
-        Me.Close()
+        ' Setting the result closes the dialog with OK. (Mono closes a modal form as soon as a
+        ' button's DialogResult is set, so Button1 carries none.)
+        Me.DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
 

@@ -56,6 +56,8 @@ Public Class GasTests
                                          d.Button1.PerformClick()
                                      End Sub)
         Ui.AnswerMessage()
+        ' 画面は開いたまま（直せる）。取消で閉じる
+        Ui.Answer(Of GasCountDialog)(Sub(d) d.Button2.PerformClick())
         f.Button_GAS.PerformClick()
         Ui.AllAnswered()
         Assert.Equal("年・月・数値の入力を確認してください。", Ui.Messages(0))
