@@ -45,7 +45,7 @@ Partial Public Class Form1
                 pd.PrinterSettings = PrintDialog1.PrinterSettings
                 ' A new PrintDocument is made on every click, so each one carries exactly one
                 ' PrintPage handler.
-                AddHandler pd.PrintPage, AddressOf Me.pd_PrintPageKantan
+                AddHandler pd.PrintPage, PrintAsImage(AddressOf Me.pd_PrintPageKantan)
                 pd.Print()
 
             End If
@@ -104,7 +104,7 @@ Partial Public Class Form1
                 '印刷ドキュメントに、印刷に使用するプリンタの設定（ダイアログで
                 'ユーザーが指定したプリンタなど）を行う
                 pd.PrinterSettings = PrintDialog1.PrinterSettings
-                AddHandler pd.PrintPage, AddressOf Me.pd_PrintPage
+                AddHandler pd.PrintPage, PrintAsImage(AddressOf Me.pd_PrintPage)
                 pd.Print()
             End If
 
@@ -179,13 +179,34 @@ Partial Public Class Form1
                 ' settings are what the PrintPage handler receives.
                 pd.DefaultPageSettings.Landscape = True
 
-                AddHandler pd.PrintPage, AddressOf Me.pd_PrintPageGraph
+                AddHandler pd.PrintPage, PrintAsImage(AddressOf Me.pd_PrintPageGraph)
                 pd.Print()
             End If
 
         End If
 
     End Sub
+
+    ' Mono の印刷（libgdiplus）では DrawString の文字だけが 1/100 インチでなくポイントとして
+    ' 置かれ、100/72 倍右下にずれてページから落ちる。そこで印刷処理はページを覆う画像
+    ' （1/100 インチ単位を 2 倍の解像度で）に描き、その画像をページに印刷する。
+    ' Mono の PageBounds は横向きでも縦向きの大きさなので、画像は長い辺の正方形にする。
+    Private Function PrintAsImage(ByVal handler As PrintPageEventHandler) As PrintPageEventHandler
+        Return Sub(sender As Object, e As PrintPageEventArgs)
+                   Dim side As Integer = Math.Max(e.PageBounds.Width, e.PageBounds.Height)
+                   Using page As New Bitmap(side * 2, side * 2)
+                       page.SetResolution(100, 100)
+                       Using g As Graphics = Graphics.FromImage(page)
+                           g.Clear(Color.White)
+                           g.ScaleTransform(2, 2)
+                           Dim pe As New PrintPageEventArgs(g, e.MarginBounds, e.PageBounds, e.PageSettings)
+                           handler(sender, pe)
+                           e.HasMorePages = pe.HasMorePages
+                       End Using
+                       e.Graphics.DrawImage(page, 0, 0, side, side)
+                   End Using
+               End Sub
+    End Function
 
     Private Sub prn_drawbox(ByVal g As Graphics, ByVal y As Integer, ByVal no As Integer)
         '白抜きの四角を描く

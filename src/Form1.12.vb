@@ -67,6 +67,8 @@ Partial Public Class Form1
         ' "375.0".
         MSFlexGrid1.Item(row, 5) = Format(Val(Text1_20.Text) / Val(Text2_20.Text), "0.0")
         MSFlexGrid1.Item(row, 6) = CInt(Text1_20.Text)
+        ' Mono の DataGrid は値を変えても描き直さない
+        MSFlexGrid1.Invalidate()
 
         ' The year-month combos and sitanohako are rebuilt after every add, update and delete, on
         ' both the IN and OUT sides.
@@ -100,7 +102,10 @@ Partial Public Class Form1
         Dim bindingManager As BindingManagerBase = MSFlexGrid1.BindingContext(MSFlexGrid1.DataSource, MSFlexGrid1.DataMember)
         ' Only the binding manager's current row is removed; rows merely highlighted in the grid
         ' are ignored.
-        bindingManager.RemoveAt(bindingManager.Position)
+        ' Mono の DataGrid は消えた行に現在のセルが残ると落ちるので、一番下の行は先に 1 行上へ移る
+        Dim pos As Integer = bindingManager.Position
+        If pos > 0 And pos = bindingManager.Count - 1 Then MSFlexGrid1.CurrentCell = New DataGridCell(pos - 1, 1)
+        bindingManager.RemoveAt(pos)
         Call makeYMcombo(10)
         Call makeYMcombo(20)
         sitanohako()
@@ -157,6 +162,7 @@ Partial Public Class Form1
         ' OUT rows have five columns and no amount, so only the quantity is validated.
         MSFlexGrid2.Item(row, 3) = Format(CSng(Text2_21.Text), "0.00")
         MSFlexGrid2.Item(row, 4) = getUnit(Get_OUT(oldOutIndex))
+        MSFlexGrid2.Invalidate()
 
         Call makeYMcombo(10)
         Call makeYMcombo(20)
@@ -185,7 +191,9 @@ Partial Public Class Form1
         End If
 
         Dim bindingManager As BindingManagerBase = MSFlexGrid2.BindingContext(MSFlexGrid2.DataSource, MSFlexGrid2.DataMember)
-        bindingManager.RemoveAt(bindingManager.Position)
+        Dim pos As Integer = bindingManager.Position
+        If pos > 0 And pos = bindingManager.Count - 1 Then MSFlexGrid2.CurrentCell = New DataGridCell(pos - 1, 1)
+        bindingManager.RemoveAt(pos)
         Call makeYMcombo(10)
         Call makeYMcombo(20)
         sitanohako()

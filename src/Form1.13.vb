@@ -166,6 +166,7 @@ Partial Public Class Form1
                 ' back as a line break.
                 ss = Replace(ss, vbCrLf, vbTab)
                 ss = Replace(ss, Chr(13), vbTab)
+                ss = Replace(ss, Chr(10), vbTab)
 
                 sr.WriteLine(ss)
 
@@ -392,6 +393,7 @@ Partial Public Class Form1
         han = Picture1.Height - y * 2
 
         Call DrawEnGraph_sub(g, x, y, han)
+        g.Dispose()
     End Sub
     Private Sub DrawEnGraph_sub(ByVal g As Graphics, ByVal X As Long, ByVal y As Long, _
                                 ByVal han As Long)
@@ -428,7 +430,6 @@ Partial Public Class Form1
         ' When the total is zero, only the blank outlined circle is left. This also keeps the
         ' division below from running with a zero total.
         If co2total = 0 Then
-            g.Dispose()
             Exit Sub
         End If
 
@@ -479,8 +480,6 @@ Partial Public Class Form1
                 End If
             Next
         End If
-
-        g.Dispose()
     End Sub
     Private Sub Text1_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text1_2.TextChanged, _
                         Text1_3.TextChanged, Text1_4.TextChanged, Text1_5.TextChanged, Text1_6.TextChanged, Text1_7.TextChanged, _

@@ -370,6 +370,8 @@ Partial Public Class Form1
         ' Mono の DataGrid は空の表に最初の行が入ると現在のセルを動かせなくなるので、その間だけ外しておく
         AddHandler dataTableIn.RowChanging, Sub(o, ev) If dataTableIn.Rows.Count = 0 Then MSFlexGrid1.SetDataBinding(Nothing, "")
         AddHandler dataTableIn.RowChanged, Sub(o, ev) If MSFlexGrid1.DataSource Is Nothing Then MSFlexGrid1.SetDataBinding(dataTableIn, dataTableIn.TableName)
+        ' 読み取り専用の表に追加行はなく、空の表をクリックすると Mono の DataGrid が落ちるので、追加行を認めない
+        dataTableIn.DefaultView.AllowNew = False
 
     End Sub
 
@@ -433,6 +435,8 @@ Partial Public Class Form1
         ' Mono の DataGrid は空の表に最初の行が入ると現在のセルを動かせなくなるので、その間だけ外しておく
         AddHandler dataTableOut.RowChanging, Sub(o, ev) If dataTableOut.Rows.Count = 0 Then MSFlexGrid2.SetDataBinding(Nothing, "")
         AddHandler dataTableOut.RowChanged, Sub(o, ev) If MSFlexGrid2.DataSource Is Nothing Then MSFlexGrid2.SetDataBinding(dataTableOut, dataTableOut.TableName)
+        ' 読み取り専用の表に追加行はなく、空の表をクリックすると Mono の DataGrid が落ちるので、追加行を認めない
+        dataTableOut.DefaultView.AllowNew = False
 
     End Sub
 

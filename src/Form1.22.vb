@@ -195,7 +195,7 @@ Partial Public Class Form1
 
             PrintFig.PrinterSettings = PrintDialog1.PrinterSettings
 
-            AddHandler PrintFig.PrintPage, AddressOf pd_PrintPageHikaku
+            AddHandler PrintFig.PrintPage, PrintAsImage(AddressOf pd_PrintPageHikaku)
 
             PrintFig.Print()
         End If

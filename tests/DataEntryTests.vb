@@ -46,6 +46,22 @@ Public Class DataEntryTests
         f.Command4.PerformClick()
         Ui.AllAnswered()
         Assert.Equal(1, t.Rows.Count)
+        ' 一番下の行、続いて残りの行を消しても、表をクリックでき、タブを替えて戻れ、また追加できる
+        f.Text1_20.Text = "2500"
+        f.Command1.PerformClick()
+        For Each remaining In {1, 0}
+            Ui.AnswerMessage(DialogResult.Yes)
+            f.Command4.Select()
+            f.Command4.PerformClick()
+            Ui.AllAnswered()
+            Assert.Equal(remaining, t.Rows.Count)
+            f.MSFlexGrid1.Select()   ' クリックと同じくフォーカスを移す
+            Ui.Invoke(f, "TabOut_Click", f, EventArgs.Empty)
+            Ui.Invoke(f, "TabIn_Click", f, EventArgs.Empty)
+        Next
+        f.Command1.PerformClick()
+        f.MSFlexGrid1.CurrentCell = New DataGridCell(0, 1)
+        Assert.Equal("2500", f.Text1_20.Text)
         Ui.Close(f)
     End Sub
 
@@ -69,10 +85,19 @@ Public Class DataEntryTests
         f.Text2_21.Text = "20"
         f.Command6.PerformClick()
         Assert.Equal(20.0, CDbl(f.MSFlexGrid2(0, 3)))
-        Ui.AnswerMessage(DialogResult.Yes)
-        f.Command7.PerformClick()
-        Ui.AllAnswered()
-        Assert.Equal(0, t.Rows.Count)
+        ' 一番下の行、続いて残りの行を消しても、表をクリックでき、また追加できる
+        f.Command5.PerformClick()
+        For Each remaining In {1, 0}
+            Ui.AnswerMessage(DialogResult.Yes)
+            f.Command7.Select()
+            f.Command7.PerformClick()
+            Ui.AllAnswered()
+            Assert.Equal(remaining, t.Rows.Count)
+            f.MSFlexGrid2.Select()
+        Next
+        f.Command5.PerformClick()
+        f.MSFlexGrid2.CurrentCell = New DataGridCell(0, 1)
+        Assert.Equal(1, t.Rows.Count)
         Ui.Close(f)
     End Sub
 

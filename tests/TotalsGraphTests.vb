@@ -28,6 +28,8 @@ Public Class TotalsGraphTests
         Using g = Graphics.FromImage(page)
             g.Clear(Color.White)
             Ui.Invoke(f, handler, f, New PrintPageEventArgs(g, New Rectangle(100, 100, page.Width - 200, page.Height - 200), New Rectangle(0, 0, page.Width, page.Height), ps))
+            ' 印刷の仕組みは処理のあとも同じ Graphics でページを閉じる
+            g.ResetTransform()
         End Using
         Dim n As Integer = 0
         For y = 0 To page.Height - 1 Step 3
@@ -36,6 +38,27 @@ Public Class TotalsGraphTests
             Next
         Next
         Return n
+    End Function
+
+    ''' <summary>印刷ダイアログに OK で答えてファイルに印刷し、その 1 ページ目を 100 dpi の画像で返す。</summary>
+    Friend Shared Function PrintToFile(ByVal f As Form1, ByVal print As Action) As Bitmap
+        Dim ps = IO.Path.Combine(Ui.Dir, "print.ps"), png = IO.Path.Combine(Ui.Dir, "print.png")
+        Ui.AnswerPrintDialog(Sub()
+                                 f.PrintDialog1.PrinterSettings.PrintToFile = True
+                                 f.PrintDialog1.PrinterSettings.PrintFileName = ps
+                             End Sub)
+        print()
+        Ui.AllAnswered()
+        Diagnostics.Process.Start("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=png16m -r100 -sOutputFile=" & png & " " & ps).WaitForExit()
+        Using b As New Bitmap(png)
+            Return New Bitmap(b)
+        End Using
+    End Function
+
+    Private Shared Function Dark(ByVal b As Bitmap, ByVal x As Integer, ByVal y As Integer) As Boolean
+        If x >= b.Width Or y >= b.Height Then Return False
+        Dim c = b.GetPixel(x, y)
+        Return CInt(c.R) + c.G + c.B < 600
     End Function
 
     <Fact>
@@ -134,12 +157,22 @@ Public Class TotalsGraphTests
                                  years = d.ComboBox1.Items.Cast(Of String)().ToArray()
                                  d.Button1.PerformClick()
                              End Sub)
-        Ui.AnswerPrintDialog(DialogResult.Cancel)
-        f.PrintBtn.PerformClick()
-        Ui.AllAnswered()
+        Dim printed = PrintToFile(f, Sub() f.PrintBtn.PerformClick())
         Assert.Equal({"2026"}, years)
         Assert.Equal("2026", CStr(Ui.Field(f, "prn_from_year")))
-        Assert.True(PrintPage(f, "pd_PrintPage", False) > 1000)
+        Dim page As Bitmap = Nothing
+        Assert.True(PrintPage(f, "pd_PrintPage", False, page) > 1000)
+        ' 印刷した紙にも、画面用の画像と同じ所に文字と線が出る（Mono の印刷では文字だけがずれていた）
+        Dim inPlace As Integer = 0, ink As Integer = 0
+        For y = 2 To page.Height - 3 Step 2
+            For x = 2 To page.Width - 3 Step 2
+                If Dark(page, x, y) Then
+                    ink += 1
+                    If Enumerable.Range(-2, 5).Any(Function(dy) Enumerable.Range(-2, 5).Any(Function(dx) Dark(printed, x + dx, y + dy))) Then inPlace += 1
+                End If
+            Next
+        Next
+        Assert.True(inPlace > ink * 0.9, inPlace & " / " & ink)
         Ui.Close(f)
     End Sub
 

@@ -66,6 +66,15 @@ Public Module Ui
         Enqueue(Function(f) f.GetType().Name = "DialogForm", Sub(f) f.DialogResult = result)
     End Sub
 
+    ''' <summary>次の印刷ダイアログで before を実行してから OK で答える。</summary>
+    Public Sub AnswerPrintDialog(ByVal before As Action)
+        Enqueue(Function(f) f.GetType().Name = "DialogForm",
+                Sub(f)
+                    before()
+                    f.DialogResult = DialogResult.OK
+                End Sub)
+    End Sub
+
     Private Sub Enqueue(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(match, act))
         ' タイマーは作ったスレッドでしか動かないので、テストのスレッドごとに作る
