@@ -255,7 +255,8 @@ Partial Public Class Form1
     Public Sub set_font_xy_label(ByVal lbl As System.Windows.Forms.Label, ByVal ft As System.Drawing.Font, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer)
         lbl.Font = ft
         lbl.Location = New System.Drawing.Point(x, y)
-        lbl.Size = New System.Drawing.Size(w, h)
+        ' Mono の Label は高さがフォントの行の高さ + 2 に満たないと文字を描かない
+        lbl.Size = New System.Drawing.Size(w, Math.Max(h, ft.Height + 2))
 
     End Sub
 

@@ -24,6 +24,20 @@ Public Class QuickEntryTests
         Return CType(Ui.Field(f, name), DataTable)
     End Function
 
+    ''' <summary>ラベルを画像に描き、文字の色の点があるかを返す。</summary>
+    Friend Shared Function ShowsText(ByVal l As Label) As Boolean
+        Using b As New Bitmap(l.Width, l.Height)
+            l.DrawToBitmap(b, New Rectangle(0, 0, b.Width, b.Height))
+            For y = 0 To b.Height - 1
+                For x = 0 To b.Width - 1
+                    Dim c = b.GetPixel(x, y)
+                    If Math.Abs(CInt(c.R) - l.ForeColor.R) + Math.Abs(CInt(c.G) - l.ForeColor.G) + Math.Abs(CInt(c.B) - l.ForeColor.B) < 60 Then Return True
+                Next
+            Next
+        End Using
+        Return False
+    End Function
+
     <Fact>
     Public Sub Typing_amounts_updates_co2_totals_and_per_person()
         Dim f = OpenMonth("2026", "4")
@@ -40,6 +54,10 @@ Public Class QuickEntryTests
         ' 目標 10% の削減額
         Assert.Equal("10", f.Label_Sakugen_per.Text)
         Assert.Equal("\ 2,000 の削減", f.Label_sakugen_yen.Text)
+        ' 数字と事業所名は画面に描かれる（Mono の Label は行の高さに足りないと何も描かない）
+        For Each l In {f.Label_total_yen, f.Label_total_co2, f.Label_1_man_kg, f.Label_Jigyosyo}
+            Assert.True(ShowsText(l), l.Name)
+        Next
         Ui.Close(f)
     End Sub
 
