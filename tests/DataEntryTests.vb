@@ -102,6 +102,26 @@ Public Class DataEntryTests
     End Sub
 
     <Fact>
+    Public Sub Date_dropdowns_draw_the_days()
+        Dim f = Ui.Open()
+        Ui.Page(f, 2)
+        ' ドロップダウンのカレンダーは日付欄のフォントで描かれる（Mono は行が欄に収まらない日を描かない）
+        For Each p In {f.DTPicker1, f.DTPicker2}
+            Using cal As New MonthCalendar With {.Font = p.CalendarFont}, b As New Bitmap(cal.Width, cal.Height)
+                cal.DrawToBitmap(b, New Rectangle(0, 0, b.Width, b.Height))
+                Dim ink = 0
+                For y = b.Height * 2 \ 5 To b.Height * 3 \ 4   ' 日の並ぶ段
+                    For x = 0 To b.Width - 1
+                        If b.GetPixel(x, y).GetBrightness() < 0.3 Then ink += 1
+                    Next
+                Next
+                Assert.True(ink > 0, p.Name)
+            End Using
+        Next
+        Ui.Close(f)
+    End Sub
+
+    <Fact>
     Public Sub Period_summary_totals_the_chosen_range()
         Dim f = QuickEntryTests.OpenMonth("2026", "4")
         f.Text1_11.Text = "4"
