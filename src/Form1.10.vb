@@ -144,6 +144,7 @@ Partial Public Class Form1
             bmp_width = MSChart1.Size.Width
             ' Passing g1 gives the bitmap the screen's resolution, so the copy keeps its on-screen
             ' scale.
+            If memoryImage IsNot Nothing Then memoryImage.Dispose()
             memoryImage = New Bitmap(bmp_width, MSChart1.Size.Height, g1)
             g2 = Graphics.FromImage(memoryImage)
 
@@ -159,6 +160,8 @@ Partial Public Class Form1
             ' again.
             g1.ReleaseHdc(hdc1)
             g2.ReleaseHdc(hdc2)
+            g1.Dispose()
+            g2.Dispose()
 
 
             '版面設定を横に

@@ -234,6 +234,11 @@ Partial Public Class Form1
         ' The chart always fits on one page.
         e.HasMorePages = False
 
+        Font0.Dispose()
+        Font1.Dispose()
+        Font18.Dispose()
+        Font3.Dispose()
+        Font4.Dispose()
     End Sub
 
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)

@@ -651,6 +651,8 @@ Partial Public Class Form1
             ' Let the user know what went wrong.
             MsgBox(e.Message)
             Exit Function
+        Finally
+            If sr IsNot Nothing Then sr.Close()
         End Try
         loadDataFromFile = True
 

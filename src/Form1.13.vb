@@ -53,8 +53,9 @@ Partial Public Class Form1
                 End Try
             End If
 
+            Dim sr As StreamReader = Nothing
             Try
-                Dim sr As New StreamReader(fname, System.Text.Encoding.GetEncoding(932))
+                sr = New StreamReader(fname, System.Text.Encoding.GetEncoding(932))
 
                 Do While sr.Peek() >= 0
                     ss_line = sr.ReadLine()
@@ -97,6 +98,8 @@ Partial Public Class Form1
                 '読み込みエラーの時は、企業名は空欄の状態
                 result = False
                 Exit Function
+            Finally
+                If sr IsNot Nothing Then sr.Close()
             End Try
 
             result = True
@@ -126,8 +129,9 @@ Partial Public Class Form1
             MsgBox("データが保存できませんでした")
 
         Else
+            Dim sr As StreamWriter = Nothing
             Try
-                Dim sr As New StreamWriter(fname, False, System.Text.Encoding.GetEncoding(932))
+                sr = New StreamWriter(fname, False, System.Text.Encoding.GetEncoding(932))
                 ' This header must stay the first line and match s_cmp in loadDataFromFile_Company
                 ' exactly. The loader compares that many characters, decoded with code page 932.
                 sr.WriteLine("環境大福帳企業データ")
@@ -214,6 +218,8 @@ Partial Public Class Form1
                 sr.Close()
             Catch Ex As Exception
                 MessageBox.Show("An error occurred printing the file - " & Ex.Message)
+            Finally
+                If sr IsNot Nothing Then sr.Close()
             End Try
 
         End If
@@ -230,7 +236,7 @@ Partial Public Class Form1
         Dim gyou As Integer = MSFlexGrid1.CurrentCell.RowNumber
         Dim ss As String
 
-        If MSFlexGrid1(gyou, 0) Is "" Then
+        If Not IsDate(MSFlexGrid1(gyou, 0)) Then
             Exit Sub
         End If
         DTPicker1.Value = CDate(MSFlexGrid1(gyou, 0))
@@ -258,7 +264,7 @@ Partial Public Class Form1
         Dim gyou As Integer = MSFlexGrid2.CurrentCell.RowNumber
         Dim ss As String
 
-        If MSFlexGrid2(gyou, 0) Is "" Then
+        If Not IsDate(MSFlexGrid2(gyou, 0)) Then
             Exit Sub
         End If
         DTPicker2.Value = CDate(MSFlexGrid2(gyou, 0))
@@ -439,6 +445,7 @@ Partial Public Class Form1
                     pieColor = getColor(m)
                     br = New SolidBrush(pieColor)
                     g.FillPie(br, CInt(X), CInt(y), CInt(han), CInt(han), 0, 360)
+                    br.Dispose()
                     g.DrawEllipse(Pens.Black, CInt(X), CInt(y), CInt(han), CInt(han))
                     Exit For
                 End If
@@ -475,6 +482,7 @@ Partial Public Class Form1
                     ' slices may not add up to exactly 360.
                     arc1 = c * 360 / co2total
                     g.FillPie(br, CInt(X), CInt(y), CInt(han), CInt(han), CInt(allarc), CInt(arc1))
+                    br.Dispose()
                     g.DrawPie(Pens.Black, CInt(X), CInt(y), CInt(han), CInt(han), CInt(allarc), CInt(arc1))
                     allarc = allarc + arc1
                 End If

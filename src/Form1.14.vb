@@ -170,10 +170,7 @@ Partial Public Class Form1
                 If IsNumeric(Text1_11.Text) Then
                     If Val(Text1_11.Text) > 0 Then
                         L_in_CO2(18).Text = Format(result / Val(Text1_11.Text), "#,##0.0")
-                        ' The label divides by Val of the text, while the saved value divides by
-                        ' CInt, which rounds to a whole number first (2.5 becomes 2). So the shown
-                        ' and saved figures can differ for fractional input.
-                        save_kaku_2(18) = result / CInt(Text1_11.Text)
+                        save_kaku_2(18) = result / Val(Text1_11.Text)
                     End If
                 End If
 
@@ -181,7 +178,7 @@ Partial Public Class Form1
                 If IsNumeric(Text2_17.Text) Then
                     If Val(Text2_17.Text) > 0 Then
                         L_in_CO2(19).Text = Format(result / Val(Text2_17.Text), "#,##0.0")
-                        save_kaku_2(19) = result / CSng(Text2_17.Text)
+                        save_kaku_2(19) = result / Val(Text2_17.Text)
                     End If
                 End If
                 '↑★->実物積上
@@ -232,7 +229,7 @@ Partial Public Class Form1
                     If Val(Text1_11.Text) > 0 Then
                         ' These are the same labels as L_out_CO2(18) and (19).
                         Label_sen1_18.Text = Format(result / Val(Text1_11.Text), "#,##0.0")
-                        save_tai_2(18) = result / CInt(Text1_11.Text)
+                        save_tai_2(18) = result / Val(Text1_11.Text)
                     End If
                 End If
 
@@ -240,7 +237,7 @@ Partial Public Class Form1
                 If IsNumeric(Text2_17.Text) Then
                     If Val(Text2_17.Text) > 0 Then
                         Label_sen1_19.Text = Format(result / Val(Text2_17.Text), "#,##0.0")
-                        save_tai_2(19) = result / CSng(Text2_17.Text)
+                        save_tai_2(19) = result / Val(Text2_17.Text)
                     End If
                 End If
             Case 2
@@ -334,7 +331,7 @@ Partial Public Class Form1
                 If IsNumeric(Text1_11.Text) Then
                     If Val(Text1_11.Text) > 0 Then
                         L_out_avg(18).Text = Format(result / Val(Text1_11.Text), "#,##0.0")
-                        save_avg_2(18) = result / CInt(Text1_11.Text)
+                        save_avg_2(18) = result / Val(Text1_11.Text)
                     End If
                 End If
 
@@ -342,7 +339,7 @@ Partial Public Class Form1
                 If IsNumeric(Text2_17.Text) Then
                     If Val(Text2_17.Text) > 0 Then
                         L_out_avg(19).Text = Format(result / Val(Text2_17.Text), "#,##0.0")
-                        save_avg_2(19) = result / CSng(Text2_17.Text)
+                        save_avg_2(19) = result / Val(Text2_17.Text)
                     End If
                 End If
         End Select

@@ -251,7 +251,7 @@ Partial Public Class Form1
             End With
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -436,9 +436,9 @@ Partial Public Class Form1
                     save_combo_multi_from = TotalCombo.SelectedItem.ToString
                 End If
 
-                ' The remembered value is the first of the month, so this also fires when the
-                ' newest record falls later in that same month, moving To to the newest entry.
-                If save_combo_lastYM.Ticks < lastest_YearMonth.Ticks Then
+                ' Both sides are the first of their month, so To moves to the newest entry only
+                ' when records in a newer month now exist.
+                If save_combo_lastYM.Ticks < tmp_YM_next.Ticks Then
                     ToCombo.SelectedIndex = cnt - 1
                     save_combo_multi_to = ToCombo.SelectedItem.ToString
                 End If

@@ -186,9 +186,11 @@ Partial Public Class Form1
         PictureOut_3.Image = getBMPfromRes("house3_off.bmp")
         PictureOut_4.Image = getBMPfromRes("house4_off.bmp")
         PictureOut_5.Image = getBMPfromRes("house5_off.bmp")
+        LabelIn_8.Text = "0 世帯分"
+        LabelOut_8.Text = "0 世帯分"
 
         ' If no range was chosen, both strings stay Nothing. Nothing compares equal to "", so the
-        ' household figure and pictures are skipped and every house stays off.
+        ' household figure stays 0 and every house stays off.
         If comboDateTo <> "" And comboDateFrom <> "" Then
 
             hani = get_hani(comboDateTo, comboDateFrom)

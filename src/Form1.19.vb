@@ -281,6 +281,7 @@ Partial Public Class Form1
         DrowObj = Me.CreateGraphics
         DrowObj.DrawLine(sent_line, 0, 84, Me.Width, 84)
         DrowObj.Dispose()
+        sent_line.Dispose()
 
     End Sub
 

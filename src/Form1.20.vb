@@ -50,6 +50,7 @@ Partial Public Class Form1
                 gGasCount = frm3.GasCount
             End If
             frm3.Dispose()
+            frm2.Dispose()
         Else
             ' With a single setting, entry 0 is edited in the simple dialog. Cancel returns before
             ' anything is stored or refreshed, and before gGasEdited is set.
@@ -73,6 +74,7 @@ Partial Public Class Form1
                 Dim fq As HeatValueDialog
                 Dim tempDate As Date
                 Dim i As Integer
+                Dim oldYear, oldMonth As String
                 fq = New HeatValueDialog
                 ' The text shown in the confirmation depends on the fields. netsu 0 shows the
                 ' fixed 41.1MJ/m3. Otherwise tani 0 means Kcal/m3 and any other tani means MJ/m3;
@@ -87,6 +89,7 @@ Partial Public Class Form1
                     End If
                 End If
                 result = fq.ShowDialog()
+                fq.Dispose()
                 ' Answering No keeps the old setting as history. The current first entry is
                 ' stamped with the month before the target month. For example, target year 2020
                 ' month 1 stamps "2019" and "12". The new values then become entry 0 and the count
@@ -106,6 +109,8 @@ Partial Public Class Form1
                     ' therefore lands two months before the current date.
                     tempDate = tempDate.AddMonths(-1)
 
+                    oldYear = gGasDatas(0).year
+                    oldMonth = gGasDatas(0).month
                     gGasDatas(0).year = tempDate.Year.ToString
                     gGasDatas(0).month = tempDate.Month.ToString
                     For i = gGasCount - 1 To 0
@@ -137,6 +142,8 @@ Partial Public Class Form1
                             gGasDatas(i - 1).tani = gGasDatas(i).tani
                             gGasDatas(i - 1).value = gGasDatas(i).value
                         Next
+                        gGasDatas(0).year = oldYear
+                        gGasDatas(0).month = oldMonth
                         ' The last used slot is emptied and the count reduced, so the count again
                         ' matches the filled entries.
                         gGasDatas(gGasCount - 1).year = ""
@@ -193,9 +200,12 @@ Partial Public Class Form1
         disp_m = CInt(Text1_1.Text)
 
         ' These are stored only after both checks pass. The other handlers compare the year and
-        ' month boxes against these strings.
+        ' month boxes against these strings, so the boxes are given the same text ("04" becomes
+        ' "4").
         now_kantan_Y = disp_y.ToString
         now_kantan_M = disp_m.ToString
+        Text1_0.Text = now_kantan_Y
+        Text1_1.Text = now_kantan_M
 
         makeKantanScreen(disp_y, disp_m)
         change_kantan_value()

@@ -274,7 +274,7 @@ Partial Public Class Form1
 
                 fs.Close()
             Catch er As Exception
-
+                MsgBox(er.Message)
             End Try
 
         End If

@@ -540,6 +540,8 @@ Partial Public Class Form1
         ' Everything fits on one page, so printing ends after this call.
         e.HasMorePages = False
 
+        gFont1.Dispose()
+        gFont2.Dispose()
     End Sub
 
 End Class

@@ -426,9 +426,9 @@ Partial Public Class Form1
             Dim xmlser As New XmlSerializer(GetType(KankyoIni))
             Try
 
-                Dim fs As New FileStream(IniFullPath, FileMode.Open)
-                gKankyoIni = xmlser.Deserialize(fs)
-                fs.Close()
+                Using fs As New FileStream(IniFullPath, FileMode.Open)
+                    gKankyoIni = xmlser.Deserialize(fs)
+                End Using
 
                 ' gAppMode is set only after Deserialize succeeds. If it throws, the mode stays
                 ' "".

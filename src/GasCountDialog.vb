@@ -617,7 +617,7 @@ Public Class GasCountDialog
         If avg1.Checked = avg2.Checked Then
             If avg1.Checked Then
                 gasEqual = True
-            ElseIf tani1.SelectedIndex = tani1.SelectedIndex _
+            ElseIf tani1.SelectedIndex = tani2.SelectedIndex _
                 And val1.Text = val2.Text Then
                 gasEqual = True
             Else

@@ -93,12 +93,12 @@ Public Class dialog1
             Me.Button2.Visible = False
         Else
             toolTip.SetToolTip(Me.Button2, "会社情報を変更します")
+            toolTip.SetToolTip(Me.TextBox_Kigyo, "会社名を入力してください")
+            toolTip.SetToolTip(Me.TextBox_Jigyosyo, "事業所名を入力してください")
             Me.Text = "会社情報入力"
             Me.Button1.Visible = False
             Me.Button2.Visible = True
         End If
-        toolTip.SetToolTip(Me.TextBox_Kigyo, "会社名を入力してください")
-        toolTip.SetToolTip(Me.TextBox_Jigyosyo, "事業所名を入力してください")
         toolTip.SetToolTip(Me.TextBox_housin, "環境経営方針を入力してください")
         toolTip.SetToolTip(Me.TextBox_mokuhyo, "CO2削減目標の数字を1～100の間で入力してください")
         If _DlGMode = 0 Then
@@ -139,11 +139,11 @@ Public Class dialog1
             MsgBox("削減目標を「1」から「100」の数字で入力してください。")
             Exit Sub
         End If
-        Dim TmpSakugenMokuhyo As Long
+        Dim TmpSakugenMokuhyo As Double
         If IsNumeric(TextBox_mokuhyo.Text) = True Then
-            ' CInt rounds half to even, so "12.5" gives 12 and "0.5" gives 0, which the range
-            ' check rejects.
-            TmpSakugenMokuhyo = CInt(TextBox_mokuhyo.Text)
+            ' Math.Round rounds half to even as CInt does, so "12.5" gives 12 and "0.5" gives 0,
+            ' which the range check rejects. A number past the Integer range is rejected too.
+            TmpSakugenMokuhyo = Math.Round(CDbl(TextBox_mokuhyo.Text))
             If TmpSakugenMokuhyo < 1 Or 100 < TmpSakugenMokuhyo Then
                 MsgBox("削減目標は「1」から「100」の間で入力してください。")
                 Exit Sub

@@ -147,6 +147,28 @@ Public Class DataEntryTests
         f.BtnReCalcIn.PerformClick()
         Assert.Equal("\ 30,000", f.InputLabel0.Text)
         Assert.Equal("567.0 Kg", f.InputLabel3.Text)
+        ' 最新の行が月の途中の日付でも、選んだ To（4 月）は作り直し（IN タブ）の後も残る
+        f.DTPicker1.Value = New Date(2026, 5, 20)
+        f.Text2_20.Text = "1000"
+        f.Text1_20.Text = "30000"
+        f.Command1.PerformClick()
+        f.ComboIn0.SelectedIndex = 0
+        f.ComboIn1.SelectedIndex = 0
+        f.BtnReCalcIn.PerformClick()
+        Ui.Invoke(f, "TabIn_Click", f, EventArgs.Empty)
+        Assert.Equal(0, f.ComboIn1.SelectedIndex)
+        Assert.Equal("\ 20,000", f.InputLabel0.Text)
+        ' 行を全て消すと期間も無くなり、世帯分は 0 に戻る
+        f.ComboIn1.SelectedIndex = 1
+        f.BtnReCalcIn.PerformClick()
+        Assert.Equal("1.1 世帯分", f.LabelIn_8.Text)
+        For i = 1 To 3
+            Ui.AnswerMessage(DialogResult.Yes)
+            f.Command4.Select()
+            f.Command4.PerformClick()
+        Next
+        Ui.AllAnswered()
+        Assert.Equal("0 世帯分", f.LabelIn_8.Text)
         Ui.Close(f)
     End Sub
 
