@@ -1,5 +1,6 @@
 Partial Class Form1
     Inherits System.Windows.Forms.Form
+#Region "Designer generated code"
 
     Friend WithEvents ComboIn0 As System.Windows.Forms.ComboBox
     Friend WithEvents ComboIn1 As System.Windows.Forms.ComboBox
@@ -36,4 +37,5 @@ Partial Class Form1
     Friend WithEvents PictureOut_4 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureOut_5 As System.Windows.Forms.PictureBox
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+#End Region
 End Class
