@@ -27,7 +27,6 @@ Partial Public Class Form1
         Dim dataRow As DataRow = dataView.Row
 
         Dim lrow As Int32
-        Dim i As Int32
         Dim row As Int32
         Dim rowcount As Int32
         ' Row starts at the current cell. The loop then moves it to the last selected row above
@@ -78,8 +77,6 @@ Partial Public Class Form1
     End Sub
     Private Sub Command4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command4.Click
         ' 入力削除
-        Dim lrow As Int32
-        Dim i As Int32
         Dim row As Int32
         Dim rowcount As Int32
         row = MSFlexGrid1.CurrentCell.RowNumber
@@ -202,8 +199,6 @@ Partial Public Class Form1
     Private Sub Command8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command8.Click
         ' 表示
 
-        Dim i As Int32
-        Dim typ As Int32
         Dim pos As Int32
 
         ' Both range combos must hold items, and the code relies on each having a selection,
@@ -247,7 +242,6 @@ Partial Public Class Form1
     Private Sub TabIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabIn.Click
         ' IN-OUTタブのInをクリック
         Dim lrow As Int32
-        Dim i As Int32
         swap_from_to()
 
         Call makeYMcombo(10)
@@ -272,7 +266,6 @@ Partial Public Class Form1
     Private Sub TabOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabOut.Click
         ' IN-OUTタブのOutをクリック
         Dim lrow As Int32
-        Dim i As Int32
         swap_from_to()
 
         Call makeYMcombo(20)
@@ -313,8 +306,6 @@ Partial Public Class Form1
     Private Sub TopBtn_Click(ByVal Index As Integer)
 
         Dim i As Long
-        Dim row As Int32
-        Dim rowcount As Int32
         Dim lrow As Int32
 
         ' Clicking the current tab again does nothing.
@@ -500,14 +491,10 @@ Partial Public Class Form1
     End Function
 
     Private Function loadDataFromFile(ByVal fname As String) As Boolean
-        Dim b As Int32
-        Dim en As Boolean
-        Dim charsRead As Integer
         Dim Total As Int32
         Dim sr As StreamReader
         Dim line As String = Nothing
         Dim ary(100) As String
-        Dim i As Int32
         Dim j As Int32
         Dim pos As Int32
 

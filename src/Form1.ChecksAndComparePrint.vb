@@ -226,8 +226,6 @@ Partial Public Class Form1
         Dim AllPictures1(20) As System.Windows.Forms.PictureBox
         Dim AllPictures2(20) As System.Windows.Forms.PictureBox
 
-        Dim Copies As Integer
-
         AllLabels1(0) = Label_tou1_0
         AllLabels1(1) = Label_tou1_1
         AllLabels1(2) = Label_tou1_2
@@ -353,8 +351,6 @@ Partial Public Class Form1
         AllPictures2(17) = Picture_hei_17
         AllPictures2(18) = Picture_hei_18
         AllPictures2(19) = Picture_hei_19
-
-        Copies = e.PageSettings.PrinterSettings.Copies
 
         Dim gFont1 As New Font("ＭＳ ゴシック", 10, FontStyle.Bold)
         Dim gFont2 As New Font("ＭＳ Ｐゴシック", 8)

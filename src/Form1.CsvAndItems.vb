@@ -364,7 +364,6 @@ Partial Public Class Form1
     Private Sub FileBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileBtn.Click
         Dim iRtn As Int32
         Dim strF As String
-        Dim strNewF As String
         Dim dlg As New company_chg
         Dim dlg2 As New dialog1
 

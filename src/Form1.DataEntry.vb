@@ -581,7 +581,6 @@ Partial Public Class Form1
             Label_1_tsubo_yen.Text = "\ " & Format(y_all / (Val(Text2_17.Text)), "#,##0")
         End If
 
-        Dim o2 As New myCommon
         Dim o2_text As String = CStr(gSakugenMokuhyo)
         ' By default the reduction is 5 percent of costs excluding y_co2. For example, (100000 -
         ' 20000) * 5 / 100 gives 4000.

@@ -14,8 +14,6 @@ Partial Public Class Form1
         Dim fobj_item_13 As New Font(InputLabel0.Font.FontFamily, 10, FontStyle.Regular)
         Dim fobj_item_13b As New Font(InputLabel0.Font.FontFamily, 10, FontStyle.Bold)
         Dim fobj_item_15 As New Font(InputLabel0.Font.FontFamily, 12, FontStyle.Regular)
-        Dim fobj_item_15b As New Font(InputLabel0.Font.FontFamily, 12, FontStyle.Bold)
-        Dim fobj_item_17 As New Font(InputLabel0.Font.FontFamily, 14, FontStyle.Regular)
         Dim fobj_item_17b As New Font(InputLabel0.Font.FontFamily, 14, FontStyle.Bold)
         Dim fobj_button_24 As New Font(InputLabel0.Font.FontFamily, 18, FontStyle.Regular)
 

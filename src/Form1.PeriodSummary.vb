@@ -34,8 +34,6 @@ Partial Public Class Form1
 
         Dim denki_nen_iki_houkoku As Long
 
-        Dim mods As myCommon
-
         Dim sakugenRatio As String
 
         Dim hani As Integer
@@ -147,8 +145,6 @@ Partial Public Class Form1
             OutputLabel5.Text = Format((out_Kg / (Val(Text2_17.Text))), "#,##0.0") & " Kg"
 
         End If
-
-        mods = New myCommon
 
         sakugenRatio = gSakugenMokuhyo.ToString
         InputLabel6.Text = "5"

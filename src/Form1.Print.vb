@@ -233,15 +233,11 @@ Partial Public Class Form1
 
         Dim line As String
 
-        '印刷部数取得
-        Dim cnt As Integer = e.PageSettings.PrinterSettings.Copies
         Dim RightMargin As Integer
 
 
         Dim x As Single
         Dim y As Single
-        Dim hagaki_w As Single
-        Dim hagaki_h As Single
 
         Dim Grid_x As Single
         Dim Grid_y As Single
@@ -249,12 +245,10 @@ Partial Public Class Form1
         ' The number in each variable name is not the point size. gfont_10 is 12 pt, while
         ' gfont_12 is 10 pt bold.
         Dim gfont_10 As New Font("ＭＳ ゴシック", 12)
-        Dim gfont_B10 As New Font("ＭＳ ゴシック", 12, FontStyle.Bold)
         Dim gfont_10_p As New Font("ＭＳ Ｐゴシック", 12)
         Dim gfont_B10_p As New Font("ＭＳ Ｐゴシック", 12, FontStyle.Bold)
 
         Dim gfont_12 As New Font("ＭＳ ゴシック", 10, FontStyle.Bold)
-        Dim gfont_12_norm As New Font("ＭＳ ゴシック", 10)
         Dim gfont_12_p As New Font("ＭＳ Ｐゴシック", 10)
         Dim gfont_8_norm As New Font("ＭＳ ゴシック", 8)
         Dim gfont_8_p As New Font("ＭＳ Ｐゴシック", 8)

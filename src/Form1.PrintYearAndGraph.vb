@@ -42,7 +42,7 @@ Partial Public Class Form1
             e.Graphics.DrawString(ct, Font3, Brushes.Black, x, y)
         End If
 
-        myBrushes1 = New SolidBrush(Color.FromArgb(CType(195, Integer), CType(218, Integer), CType(204, Integer)))
+        myBrushes1 = New SolidBrush(Color.FromArgb(195, 218, 204))
         e.Graphics.FillRectangle(myBrushes1, New Rectangle(68, 191, 1000, 540))
 
         y = 117
@@ -221,7 +221,7 @@ Partial Public Class Form1
 
         e.Graphics.DrawString(ko, Font4, Brushes.Black, x, y)
 
-        myBrushes1 = New SolidBrush(Color.FromArgb(CType(0, Integer), CType(136, Integer), CType(55, Integer)))
+        myBrushes1 = New SolidBrush(Color.FromArgb(0, 136, 55))
         e.Graphics.FillRectangle(myBrushes1, New Rectangle(19, 131, 45, 45))
 
         e.Graphics.FillRectangle(myBrushes1, New Rectangle(19, 152, 1097, 8))
@@ -464,7 +464,7 @@ Partial Public Class Form1
 
             Dim myBrushes1 As SolidBrush
 
-            myBrushes1 = New SolidBrush(Color.FromArgb(CType(0, Integer), CType(136, Integer), CType(55, Integer)))
+            myBrushes1 = New SolidBrush(Color.FromArgb(0, 136, 55))
             e.Graphics.FillRectangle(myBrushes1, New Rectangle(mm2inch(20), mm2inch(52), mm2inch(12), mm2inch(12)))
 
             e.Graphics.FillRectangle(myBrushes1, New Rectangle(mm2inch(20), mm2inch(57.8), mm2inch(170), mm2inch(2.1)))

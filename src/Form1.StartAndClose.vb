@@ -100,13 +100,6 @@ Partial Public Class Form1
             gSakugenMokuhyo = 5
         End If
 
-        Dim strHousin As String = gHousin
-
-        strHousin = VB.Replace(strHousin, vbCrLf, vbTab)
-        strHousin = VB.Replace(strHousin, vbCr, vbTab)
-        strHousin = CStr(gSakugenMokuhyo)
-        strHousin = VB.Replace(strHousin, vbLf, vbTab)
-
         dlg.Dispose()
 
         Label_Kigyo.Text = gCompany
