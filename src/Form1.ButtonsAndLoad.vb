@@ -472,7 +472,7 @@ Partial Public Class Form1
         ' LastTabPage is updated only after a successful switch, so the early exits keep the old
         ' tab.
         LastTabPage = Index
-        Call drow_top_line()
+        Call draw_top_line()
 
     End Sub
     Private Function getBMPfromRes(ByVal name As String) As Image
@@ -515,18 +515,18 @@ Partial Public Class Form1
         ' file must start with the header text, or the load stops before a single line is read.
         If gAppMode <> "OLD" And ff <> "datain.txt" Then
             Try
-                Dim aa As String
-                aa = "環境大福帳企業データ"
+                Dim header As String
+                header = "環境大福帳企業データ"
                 Dim fs As New FileStream(fname, FileMode.Open, FileAccess.Read, FileShare.Read)
                 ' Code page 932 (Shift-JIS) must match the StreamReader below, or the multibyte
                 ' header text would not compare equal.
                 Dim br As New BinaryReader(fs, System.Text.Encoding.GetEncoding(932))
-                Total = aa.Length
+                Total = header.Length
 
                 'テキストを読み込む
                 line = New String(br.ReadChars(Total))
                 br.Close()
-                If line <> aa Then
+                If line <> header Then
                     MsgBox("読み込もうとしているデータファイルは環境大福帳のデータでは無いようです。ご確認ください。")
                     Return False
                 End If

@@ -581,7 +581,7 @@ Partial Public Class Form1
             Label_1_tsubo_yen.Text = "\ " & Format(y_all / (Val(Text2_17.Text)), "#,##0")
         End If
 
-        Dim o2_text As String = CStr(gSakugenMokuhyo)
+        Dim sakugenRatio As String = CStr(gSakugenMokuhyo)
         ' By default the reduction is 5 percent of costs excluding y_co2. For example, (100000 -
         ' 20000) * 5 / 100 gives 4000.
         Label_Sakugen_per.Text = "5"
@@ -589,9 +589,9 @@ Partial Public Class Form1
 
 
         ' A non-zero saved target replaces the default percentage.
-        If IsNumeric(o2_text) = True AndAlso CInt(o2_text) <> 0 Then
-            Label_Sakugen_per.Text = o2_text
-            Label_sakugen_yen.Text = "\ " & Format(((y_all - y_co2) * CDbl(o2_text)) / 100, "#,##0") & " の削減"
+        If IsNumeric(sakugenRatio) = True AndAlso CInt(sakugenRatio) <> 0 Then
+            Label_Sakugen_per.Text = sakugenRatio
+            Label_sakugen_yen.Text = "\ " & Format(((y_all - y_co2) * CDbl(sakugenRatio)) / 100, "#,##0") & " の削減"
         End If
 
     End Sub

@@ -483,8 +483,8 @@ Partial Public Class Form1
     Private Function isInYM(ByVal fromYM As String, ByVal toYM As String, ByVal val As String) As Boolean
 
         ' Returning early leaves the result False.
-        Dim ture_false As Boolean
-        ture_false = False
+        Dim true_false As Boolean
+        true_false = False
 
         If Not IsDate(fromYM) Then
             Exit Function
@@ -506,10 +506,10 @@ Partial Public Class Form1
 
         If dtFrom.Ticks <= dtVal.Ticks And
             dtVal.Ticks < dtTo.Ticks Then
-            ture_false = True
+            true_false = True
         End If
 
-        isInYM = ture_false
+        isInYM = true_false
     End Function
 
     Private Sub BtnReCalcIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReCalcIn.Click

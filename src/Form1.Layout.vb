@@ -9,13 +9,11 @@ Partial Public Class Form1
     Public Sub set_all_pos()
         Dim fmy As New Font(InputLabel0.Font.FontFamily, 9, FontStyle.Regular)
         Dim fmb As New Font(InputLabel0.Font.FontFamily, 9, FontStyle.Bold)
-        ' fobj_item_13 is 10 pt, fobj_item_15 is 12 pt and fobj_item_17 is 14 pt; the size
-        ' argument is what takes effect.
-        Dim fobj_item_13 As New Font(InputLabel0.Font.FontFamily, 10, FontStyle.Regular)
-        Dim fobj_item_13b As New Font(InputLabel0.Font.FontFamily, 10, FontStyle.Bold)
-        Dim fobj_item_15 As New Font(InputLabel0.Font.FontFamily, 12, FontStyle.Regular)
-        Dim fobj_item_17b As New Font(InputLabel0.Font.FontFamily, 14, FontStyle.Bold)
-        Dim fobj_button_24 As New Font(InputLabel0.Font.FontFamily, 18, FontStyle.Regular)
+        Dim fobj_item_10 As New Font(InputLabel0.Font.FontFamily, 10, FontStyle.Regular)
+        Dim fobj_item_10b As New Font(InputLabel0.Font.FontFamily, 10, FontStyle.Bold)
+        Dim fobj_item_12 As New Font(InputLabel0.Font.FontFamily, 12, FontStyle.Regular)
+        Dim fobj_item_14b As New Font(InputLabel0.Font.FontFamily, 14, FontStyle.Bold)
+        Dim fobj_button_18 As New Font(InputLabel0.Font.FontFamily, 18, FontStyle.Regular)
 
         set_font_xy_check(Check1_0, fmy, 21, 83, 93, 16)
         set_font_xy_check(Check1_1, fmy, 23, 127, 93, 16)
@@ -68,41 +66,41 @@ Partial Public Class Form1
         Frame3.Location = New Point(326, 10)
         Frame3.Size = New Size(420, 32)
 
-        Call set_font_xy_label(InputLabel0, fobj_button_24, 133, 571, 250, 24)
-        Call set_font_xy_label(InputLabel1, fobj_item_13, 256, 602, 126, 16)
-        Call set_font_xy_label(InputLabel2, fobj_item_13, 256, 618, 126, 16)
-        Call set_font_xy_label(InputLabel3, fobj_button_24, 150, 655, 230, 23)
-        Call set_font_xy_label(InputLabel4, fobj_item_13, 276, 684, 106, 16)
-        Call set_font_xy_label(InputLabel5, fobj_item_13, 276, 699, 106, 16)
-        Call set_font_xy_label(InputLabel6, fobj_item_13b, 428, 585, 26, 16)
-        Call set_font_xy_label(InputLabel7, fobj_item_17b, 536, 586, 215, 24)
+        Call set_font_xy_label(InputLabel0, fobj_button_18, 133, 571, 250, 24)
+        Call set_font_xy_label(InputLabel1, fobj_item_10, 256, 602, 126, 16)
+        Call set_font_xy_label(InputLabel2, fobj_item_10, 256, 618, 126, 16)
+        Call set_font_xy_label(InputLabel3, fobj_button_18, 150, 655, 230, 23)
+        Call set_font_xy_label(InputLabel4, fobj_item_10, 276, 684, 106, 16)
+        Call set_font_xy_label(InputLabel5, fobj_item_10, 276, 699, 106, 16)
+        Call set_font_xy_label(InputLabel6, fobj_item_10b, 428, 585, 26, 16)
+        Call set_font_xy_label(InputLabel7, fobj_item_14b, 536, 586, 215, 24)
 
         Call set_font_xy_label(LabelIn_8, fmb, 542, 707, 210, 14)
 
-        Call set_font_xy_label(OutputLabel0, fobj_button_24, 133, 526, 250, 24)
-        Call set_font_xy_label(OutputLabel1, fobj_item_13, 256, 555, 126, 16)
-        Call set_font_xy_label(OutputLabel2, fobj_item_13, 256, 572, 126, 16)
-        Call set_font_xy_label(OutputLabel3, fobj_button_24, 150, 610, 230, 24)
-        Call set_font_xy_label(OutputLabel4, fobj_item_13, 276, 639, 116, 16)
-        Call set_font_xy_label(OutputLabel5, fobj_item_13, 276, 654, 116, 16)
-        Call set_font_xy_label(OutputLabel6, fobj_item_13b, 428, 540, 26, 16)
-        Call set_font_xy_label(OutputLabel7, fobj_item_17b, 536, 542, 215, 24)
+        Call set_font_xy_label(OutputLabel0, fobj_button_18, 133, 526, 250, 24)
+        Call set_font_xy_label(OutputLabel1, fobj_item_10, 256, 555, 126, 16)
+        Call set_font_xy_label(OutputLabel2, fobj_item_10, 256, 572, 126, 16)
+        Call set_font_xy_label(OutputLabel3, fobj_button_18, 150, 610, 230, 24)
+        Call set_font_xy_label(OutputLabel4, fobj_item_10, 276, 639, 116, 16)
+        Call set_font_xy_label(OutputLabel5, fobj_item_10, 276, 654, 116, 16)
+        Call set_font_xy_label(OutputLabel6, fobj_item_10b, 428, 540, 26, 16)
+        Call set_font_xy_label(OutputLabel7, fobj_item_14b, 536, 542, 215, 24)
 
         Call set_font_xy_label(LabelOut_8, fmb, 540, 659, 213, 14)
 
-        Call set_font_xy_label(Label_total_yen, fobj_button_24, 133, 846, 250, 24)
-        Call set_font_xy_label(Label_1_man_yen, fobj_item_13, 253, 872, 130, 16)
-        Call set_font_xy_label(Label_1_tsubo_yen, fobj_item_13, 253, 888, 130, 16)
-        Call set_font_xy_label(Label_total_co2, fobj_button_24, 151, 927, 230, 24)
-        Call set_font_xy_label(Label_1_man_kg, fobj_item_13, 290, 957, 92, 16)
-        Call set_font_xy_label(Label_1_tsubo_kg, fobj_item_13, 290, 972, 92, 16)
-        Call set_font_xy_label(Label_Sakugen_per, fobj_item_13b, 414, 862, 45, 14)
-        Call set_font_xy_label(Label_sakugen_yen, fobj_item_17b, 546, 863, 202, 24)
+        Call set_font_xy_label(Label_total_yen, fobj_button_18, 133, 846, 250, 24)
+        Call set_font_xy_label(Label_1_man_yen, fobj_item_10, 253, 872, 130, 16)
+        Call set_font_xy_label(Label_1_tsubo_yen, fobj_item_10, 253, 888, 130, 16)
+        Call set_font_xy_label(Label_total_co2, fobj_button_18, 151, 927, 230, 24)
+        Call set_font_xy_label(Label_1_man_kg, fobj_item_10, 290, 957, 92, 16)
+        Call set_font_xy_label(Label_1_tsubo_kg, fobj_item_10, 290, 972, 92, 16)
+        Call set_font_xy_label(Label_Sakugen_per, fobj_item_10b, 414, 862, 45, 14)
+        Call set_font_xy_label(Label_sakugen_yen, fobj_item_14b, 546, 863, 202, 24)
 
         Call set_font_xy_label(Label_CO2_HOME, fmb, 558, 984, 200, 14)
 
-        Call set_font_xy_label(Label_IN, fobj_item_15, 656, 88, 105, 22)
-        Call set_font_xy_label(Label_OUT, fobj_item_15, 656, 87, 112, 22)
+        Call set_font_xy_label(Label_IN, fobj_item_12, 656, 88, 105, 22)
+        Call set_font_xy_label(Label_OUT, fobj_item_12, 656, 87, 112, 22)
         Call set_font_xy_label(Label_total, fmy, 599, 185, 100, 16)
         Call set_font_xy_label(Label_kobetsu, fmy, 654, 220, 44, 15)
         Call set_font_xy_label(Label_per, fmy, 723, 220, 25, 15)
@@ -160,7 +158,7 @@ Partial Public Class Form1
         Call set_font_xy_text(Text1_11, fmy, 380, 141, 46, 18)
         Call set_font_xy_text(Text1_12, fmy, 379, 168, 46, 18)
         Call set_font_xy_text(Text1_13, fmy, 379, 256, 45, 18)
-        Call set_font_xy_text(Text1_20, fobj_item_15, 652, 422, 120, 22)
+        Call set_font_xy_text(Text1_20, fobj_item_12, 652, 422, 120, 22)
 
         Call set_font_xy_text(Text2_0, fmy, 68, 182, 53, 18)
         Call set_font_xy_text(Text2_1, fmy, 68, 269, 53, 18)
@@ -183,8 +181,8 @@ Partial Public Class Form1
 
 
         Call set_font_xy_text(Text2_17, fmy, 379, 282, 49, 18)
-        Call set_font_xy_text(Text2_20, fobj_item_15, 652, 390, 119, 22)
-        Call set_font_xy_text(Text2_21, fobj_item_15, 652, 368, 120, 20)
+        Call set_font_xy_text(Text2_20, fobj_item_12, 652, 390, 119, 22)
+        Call set_font_xy_text(Text2_21, fobj_item_12, 652, 368, 120, 20)
 
         ' Toggle buttons step 30 px down from y = 115, each 24 px high, leaving 6 px between them.
         Call set_xy_picture(ToggleButton0, 652, 115, 118, 24)
@@ -246,10 +244,10 @@ Partial Public Class Form1
         If BASE5.Visible Then this_page_no = 5
     End Function
 
-    Private Sub drow_top_line()
+    Private Sub draw_top_line()
         Dim rgbColor As Color
         Dim sent_line As System.Drawing.Pen
-        Dim DrowObj As Graphics
+        Dim DrawObj As Graphics
         Dim PageNo As Long
         PageNo = this_page_no()
         If PageNo = 0 Then
@@ -272,13 +270,13 @@ Partial Public Class Form1
         ' vanishes on the next repaint of the panel or form, so this method has to run again after
         ' one. The same line at y = 84 goes onto both surfaces because anything drawn on the form
         ' is hidden wherever PanelHead covers it.
-        DrowObj = PanelHead.CreateGraphics
-        DrowObj.DrawLine(sent_line, 0, 84, PanelHead.Width, 84)
-        DrowObj.Dispose()
+        DrawObj = PanelHead.CreateGraphics
+        DrawObj.DrawLine(sent_line, 0, 84, PanelHead.Width, 84)
+        DrawObj.Dispose()
 
-        DrowObj = Me.CreateGraphics
-        DrowObj.DrawLine(sent_line, 0, 84, Me.Width, 84)
-        DrowObj.Dispose()
+        DrawObj = Me.CreateGraphics
+        DrawObj.DrawLine(sent_line, 0, 84, Me.Width, 84)
+        DrawObj.Dispose()
         sent_line.Dispose()
 
     End Sub

@@ -242,14 +242,12 @@ Partial Public Class Form1
         Dim Grid_x As Single
         Dim Grid_y As Single
 
-        ' The number in each variable name is not the point size. gfont_10 is 12 pt, while
-        ' gfont_12 is 10 pt bold.
-        Dim gfont_10 As New Font("ＭＳ ゴシック", 12)
-        Dim gfont_10_p As New Font("ＭＳ Ｐゴシック", 12)
-        Dim gfont_B10_p As New Font("ＭＳ Ｐゴシック", 12, FontStyle.Bold)
+        Dim gfont_12 As New Font("ＭＳ ゴシック", 12)
+        Dim gfont_12_p As New Font("ＭＳ Ｐゴシック", 12)
+        Dim gfont_B12_p As New Font("ＭＳ Ｐゴシック", 12, FontStyle.Bold)
 
-        Dim gfont_12 As New Font("ＭＳ ゴシック", 10, FontStyle.Bold)
-        Dim gfont_12_p As New Font("ＭＳ Ｐゴシック", 10)
+        Dim gfont_B10 As New Font("ＭＳ ゴシック", 10, FontStyle.Bold)
+        Dim gfont_10_p As New Font("ＭＳ Ｐゴシック", 10)
         Dim gfont_8_norm As New Font("ＭＳ ゴシック", 8)
         Dim gfont_8_p As New Font("ＭＳ Ｐゴシック", 8)
         Dim gfont_8_p_b As New Font("ＭＳ Ｐゴシック", 8, FontStyle.Bold)
@@ -279,16 +277,16 @@ Partial Public Class Form1
             y = 104
             line = gCompany
             ' The measured width is rounded to whole units before it is subtracted.
-            x = RightMargin - CInt(e.Graphics.MeasureString(line, gfont_12).Width)
-            e.Graphics.DrawString(line, gfont_12, Brushes.Black, x, y)
+            x = RightMargin - CInt(e.Graphics.MeasureString(line, gfont_B10).Width)
+            e.Graphics.DrawString(line, gfont_B10, Brushes.Black, x, y)
         End If
 
 
         If gJigyosyo <> "" Then
             y = 120
             line = gJigyosyo
-            x = RightMargin - CInt(e.Graphics.MeasureString(line, gfont_12).Width)
-            e.Graphics.DrawString(line, gfont_12, Brushes.Black, x, y)
+            x = RightMargin - CInt(e.Graphics.MeasureString(line, gfont_B10).Width)
+            e.Graphics.DrawString(line, gfont_B10, Brushes.Black, x, y)
         End If
 
         'グリッドからの相対位置に変更
@@ -473,38 +471,38 @@ Partial Public Class Form1
         x = Grid_x + dpi2inch(177)
         y = Grid_y + dpi2inch(1034)
         line = Label_total_yen.Text
-        draw_textbox(e.Graphics, x, y, dpi2inch(315), dpi2inch(27), line, gfont_10_p, Brushes.Black, 1, 1)
+        draw_textbox(e.Graphics, x, y, dpi2inch(315), dpi2inch(27), line, gfont_12_p, Brushes.Black, 1, 1)
         x = Grid_x + dpi2inch(272)
         y = Grid_y + dpi2inch(1066)
         line = Label_1_man_yen.Text
-        draw_textbox(e.Graphics, x, y, dpi2inch(220), dpi2inch(18), line, gfont_12_p, Brushes.Black, 1, 1)
+        draw_textbox(e.Graphics, x, y, dpi2inch(220), dpi2inch(18), line, gfont_10_p, Brushes.Black, 1, 1)
         x = Grid_x + dpi2inch(272)
         y = Grid_y + dpi2inch(1086)
         line = Label_1_tsubo_yen.Text
-        draw_textbox(e.Graphics, x, y, dpi2inch(220), dpi2inch(18), line, gfont_12_p, Brushes.Black, 1, 1)
+        draw_textbox(e.Graphics, x, y, dpi2inch(220), dpi2inch(18), line, gfont_10_p, Brushes.Black, 1, 1)
 
         x = Grid_x + dpi2inch(177)
         y = Grid_y + dpi2inch(1140)
         line = Label_total_co2.Text
-        draw_textbox(e.Graphics, x, y, dpi2inch(315), dpi2inch(27), line, gfont_10_p, Brushes.Black, 1, 1)
+        draw_textbox(e.Graphics, x, y, dpi2inch(315), dpi2inch(27), line, gfont_12_p, Brushes.Black, 1, 1)
         x = Grid_x + dpi2inch(331)
         y = Grid_y + dpi2inch(1172)
         line = Label_1_man_kg.Text
-        draw_textbox(e.Graphics, x, y, dpi2inch(160), dpi2inch(18), line, gfont_12_p, Brushes.Black, 1, 1)
+        draw_textbox(e.Graphics, x, y, dpi2inch(160), dpi2inch(18), line, gfont_10_p, Brushes.Black, 1, 1)
         x = Grid_x + dpi2inch(331)
         y = Grid_y + dpi2inch(1195)
         line = Label_1_tsubo_kg.Text
-        draw_textbox(e.Graphics, x, y, dpi2inch(160), dpi2inch(18), line, gfont_12_p, Brushes.Black, 1, 1)
+        draw_textbox(e.Graphics, x, y, dpi2inch(160), dpi2inch(18), line, gfont_10_p, Brushes.Black, 1, 1)
 
         x = Grid_x + dpi2inch(534)
         y = Grid_y + dpi2inch(1047)
         line = Label_Sakugen_per.Text
         ' The brush is taken from the label's ForeColor so the printed colour matches the screen.
-        draw_textbox(e.Graphics, x, y, dpi2inch(58), dpi2inch(23), line, gfont_12, New SolidBrush(Label_Sakugen_per.ForeColor), 1, 0)
+        draw_textbox(e.Graphics, x, y, dpi2inch(58), dpi2inch(23), line, gfont_B10, New SolidBrush(Label_Sakugen_per.ForeColor), 1, 0)
         x = Grid_x + dpi2inch(697)
         y = Grid_y + dpi2inch(1056)
         line = Label_sakugen_yen.Text
-        draw_textbox(e.Graphics, x, y, dpi2inch(285), dpi2inch(27), line, gfont_B10_p, New SolidBrush(Label_sakugen_yen.ForeColor), 0, 1)
+        draw_textbox(e.Graphics, x, y, dpi2inch(285), dpi2inch(27), line, gfont_B12_p, New SolidBrush(Label_sakugen_yen.ForeColor), 0, 1)
 
         'picture1
         e.Graphics.DrawImage(Picture_CO2_HOME1.Image, New RectangleF(Grid_x + dpi2inch(695), Grid_y + dpi2inch(1125), dpi2inch(44), dpi2inch(44)))

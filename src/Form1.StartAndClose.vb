@@ -359,16 +359,16 @@ Partial Public Class Form1
         GlobalKidouFlag = True
 
         ' データロード終了時にLastTabのデータを表示する
-        Dim hoge As Integer
-        hoge = gKankyoIni.LastPage
+        Dim lastPage As Integer
+        lastPage = gKankyoIni.LastPage
         ' A stored page outside 0 to 4 falls back to page 0.
-        If hoge < 0 Or hoge > 4 Then
-            hoge = 0
+        If lastPage < 0 Or lastPage > 4 Then
+            lastPage = 0
         End If
         ' -1 matches no page, so no page counts as shown before the first TopBtn_Click.
         LastTabPage = -1
         LastIOTabPage = 0
-        TopBtn_Click(hoge)
+        TopBtn_Click(lastPage)
 
         Me.SetStyle(ControlStyles.UserPaint Or _
             ControlStyles.AllPaintingInWmPaint Or _
@@ -402,12 +402,12 @@ Partial Public Class Form1
         PanelBase.Height = Me.Height - (HEADER_HEIGHT + SystemInformation.CaptionHeight + SystemInformation.FrameBorderSize.Height * 2)
         PanelBase.Width = Me.Width - SystemInformation.FrameBorderSize.Width * 2
 
-        Call drow_top_line()
+        Call draw_top_line()
 
     End Sub
 
     Private Sub Form_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Call drow_top_line()
+        Call draw_top_line()
     End Sub
 
     Private Sub ReadIniData()
