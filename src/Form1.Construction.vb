@@ -30,14 +30,7 @@ Partial Public Class Form1
 
 #End Region
 
-	''' <summary>
-	''' A Visual Basic array bound is the top index, so this holds 21 values, indices 0 to 20; the
-	''' save arrays below are the same size.
-	''' </summary>
 	Public CarbonDioxideLevels(20) As Double
-	''' <summary>
-	''' Five entries, indices 0 to 4.
-	''' </summary>
 	Public gGasDatas(4) As GasData
 
 	Public save_kaku_1(20) As Double

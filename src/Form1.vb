@@ -3,11 +3,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Every control here is declared WithEvents so that Handles clauses can bind to it. Assigning
-    ''' a different control to one of these fields unhooks the handlers from the old control and
-    ''' hooks them to the new one.
-    ''' </summary>
     Friend WithEvents PrintBtn As System.Windows.Forms.Button
     Friend WithEvents TopBtn1 As System.Windows.Forms.PictureBox
     Friend WithEvents TopBtn2 As System.Windows.Forms.PictureBox
@@ -155,19 +150,11 @@ Partial Public Class Form1
     Private components As System.ComponentModel.IContainer
 
 #Region " 変数宣言 "
-    ''' <summary>
-    ''' Integer fields start at 0, which is also a valid index. A value of 0 therefore cannot tell
-    ''' "no previous selection" apart from "first item was selected."
-    ''' </summary>
     Dim oldInIndex As Integer
     Dim oldOutIndex As Integer
 
     Dim co2total As Double
 
-    ''' <summary>
-    ''' These also start at 0 on a new form, the same value as the first tab, until they are
-    ''' written.
-    ''' </summary>
     Dim LastTabPage As Integer
     Dim LastIOTabPage As Integer
 
@@ -182,15 +169,9 @@ Partial Public Class Form1
     Const EDIT_BUTTON_X As Integer = 592
     Const EDIT_BUTTON_Y As Integer = 787
 
-    ''' <summary>
-    ''' A Boolean field starts as False until it is set.
-    ''' </summary>
     Dim GlobalKidouFlag As Boolean
 #End Region
 
-    ''' <summary>
-    ''' Holds Nothing until an instance is assigned. Members must not be called on it before then.
-    ''' </summary>
     Dim gKankyoIni As KankyoIni
     Dim gAppMode As String
     ''' <summary>
@@ -201,17 +182,8 @@ Partial Public Class Form1
 
     Dim gCompany As String    ' 会社名
     Dim gJigyosyo As String   ' 事業所名
-    ''' <summary>
-    ''' Integer holds whole numbers only. A fractional value assigned by implicit conversion or CInt
-    ''' is rounded to the nearest even number, so 2.5 is stored as 2 and 3.5 as 4.
-    ''' </summary>
     Dim gSakugenMokuhyo As Integer
     Dim gHousin As String
-    ''' <summary>
-    ''' Single keeps about 7 significant digits, so a value such as 12345.678 is stored only
-    ''' approximately. Any result derived from it carries that rounding. Floating-point division by
-    ''' a zero Single yields Infinity or NaN rather than raising an exception.
-    ''' </summary>
     Dim gNobeyuka As Single '延べ床面積
     Dim gCar As Integer  ' 保有台数
 
@@ -219,31 +191,18 @@ Partial Public Class Form1
     Dim gArea As String      ' 地域
     Dim dataFilePath As String
 
-    ''' <summary>
-    ''' Both tables are Nothing until they are created or assigned. Binding a grid or reading rows
-    ''' before then fails.
-    ''' </summary>
     Dim dataTableIn As System.Data.DataTable
     Dim dataTableOut As System.Data.DataTable
 
     'メモリイメージ（印刷用）
     Dim memoryImage As Bitmap
 
-    ''' <summary>
-    ''' These String fields hold Nothing until assigned. String methods such as Trim or Substring
-    ''' throw if called on Nothing, while VB's = operator treats Nothing as equal to an empty
-    ''' string.
-    ''' </summary>
     Dim prn_from_year As String
     Dim prn_to_year As String
     Dim save_combo_one_from As String
     Dim save_combo_one_to As String
     Dim save_combo_multi_from As String
     Dim save_combo_multi_to As String
-    ''' <summary>
-    ''' A Date starts at DateTime.MinValue until it is assigned. An unset value therefore compares
-    ''' earlier than any real month.
-    ''' </summary>
     Dim save_combo_startYM As Date
     Dim save_combo_lastYM As Date
 
@@ -256,23 +215,12 @@ Partial Public Class Form1
 #Region " 数値データ定数 "
     Dim now_kantan_Y As String
     Dim now_kantan_M As String
-    ''' <summary>
-    ''' As a Const, this value is fixed when the program is compiled. It cannot be changed from
-    ''' kankyo.xml or at run time, and changing it means rebuilding.
-    ''' </summary>
     Const SETAI_HEIKIN As Double = 5045.4
 #End Region
 
 #Region " 数値データ格納変数 "
 #End Region
 
-    ''' <summary>
-    ''' BitBlt copies a rectangle of pixels from the source device context to the destination, and
-    ''' dwRop chooses how they combine; the well-known SRCCOPY value &amp;HCC0020 copies them
-    ''' unchanged. Both handles must be GDI device contexts. Any handle taken from Graphics.GetHdc
-    ''' must be handed back with ReleaseHdc before that Graphics is drawn on again. The Win32 BOOL
-    ''' result marshals to Boolean by default, and False means no pixels were copied.
-    ''' </summary>
     <DllImport("gdi32.dll", EntryPoint:="BitBlt")>
     Private Shared Function BitBlt(ByVal hdcDest As IntPtr, ByVal nXDest As Integer, ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcSrc As IntPtr, ByVal nXSrc As Integer, ByVal nYSrc As Integer, ByVal dwRop As Integer) As Boolean
     End Function
